@@ -11,7 +11,9 @@ Public Class Main
     Public indicatorScale As Integer
     Public InputType As Integer
     Public OutputType As Integer
-    Declare Sub Sleep Lib "kernel32" Alias "Sleep" (ByVal dwMilliseconds As Long)
+    Shared Sub Sleep(ByVal dwMilliseconds As Long)
+        System.Threading.Thread.Sleep(dwMilliseconds)
+    End Sub
 
     Public MaxPort As Integer
     Public MaxSTBD As Integer

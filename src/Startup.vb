@@ -13,7 +13,7 @@ Public Class StartUp
 
     ''' <summary>Handles the initial form activated (shown)</summary>
     Private Sub StartUp_Activated(sender As System.Object, e As System.EventArgs) Handles MyBase.Shown
-        Main.Hide()
+        BeginInvoke(New MethodInvoker(Sub() Main.Hide()))
         Refresh()
     End Sub
 

@@ -1,0 +1,3 @@
+Public Class Manual
+
+End Class

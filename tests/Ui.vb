@@ -1,0 +1,77 @@
+Imports System.Threading
+Imports System.Windows.Forms
+Imports SmartBoxcall.My
+
+''' <summary>
+''' Runs the tests' window work on one thread, as the program's default form instances belong to
+''' the thread that made them, and answers the modal dialogs that the program opens there.
+''' </summary>
+Public Module Ui
+    Private pump As Control
+    Private ReadOnly answers As New Queue(Of Action(Of Form))
+    Private ReadOnly answered As New HashSet(Of Form)
+    ''' <summary>The text of every message box shown since the last Start.</summary>
+    Public ReadOnly Messages As New List(Of String)
+
+    Public Sub Run(ByVal work As Action)
+        If pump Is Nothing Then
+            ' /dev/ttyS0 is this machine's console: refuse to run outside run.sh's own mount namespace.
+            If IO.File.ReadAllText("/proc/self/mountinfo").IndexOf(" /dev/ttyS0 ") < 0 Then Throw New InvalidOperationException("run the tests with run.sh")
+            Dim ready As New ManualResetEvent(False)
+            Dim thread As New Thread(Sub()
+                                         pump = New Control()
+                                         pump.CreateControl()
+                                         Dim timer As New Windows.Forms.Timer With {.Interval = 50, .Enabled = True}
+                                         AddHandler timer.Tick, AddressOf Answer
+                                         ready.Set()
+                                         Application.Run()
+                                     End Sub)
+            thread.SetApartmentState(ApartmentState.STA)
+            thread.IsBackground = True
+            thread.Start()
+            ready.WaitOne()
+        End If
+        pump.Invoke(work)
+    End Sub
+
+    ''' <summary>Answers the next modal dialog that opens with this action.</summary>
+    Public Sub OnDialog(ByVal action As Action(Of Form))
+        answers.Enqueue(action)
+    End Sub
+
+    ''' <summary>Answers the next message box by clicking the button with this text.</summary>
+    Public Sub OnMessage(ByVal button As String)
+        OnDialog(Sub(box)
+                     Messages.Add(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box))
+                     box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = button).PerformClick()
+                 End Sub)
+    End Sub
+
+    Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
+        Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Visible AndAlso f.Modal AndAlso Not answered.Contains(f))
+        If dialog IsNot Nothing AndAlso answers.Count > 0 Then
+            answered.Add(dialog)
+            answers.Dequeue()(dialog)
+        End If
+    End Sub
+
+    ''' <summary>Starts the program as its application framework does: Main made and shown.</summary>
+    Public Sub Start()
+        Run(Sub()
+                Messages.Clear()
+                answers.Clear()
+                MyProject.Forms.Main.Show()
+                Application.DoEvents()
+            End Sub)
+    End Sub
+
+    ''' <summary>Ends what a test left of the program, so that the next one starts anew.</summary>
+    Public Sub Finish()
+        Run(Sub()
+                MyProject.Forms.Settings = Nothing
+                MyProject.Forms.Manual = Nothing
+                MyProject.Forms.Main = Nothing
+                MyProject.Forms.StartUp = Nothing
+            End Sub)
+    End Sub
+End Module
