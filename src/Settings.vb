@@ -86,9 +86,9 @@ Public Class Settings
             Main.WriteInputCurve()
             Main.WriteOutputCurves()
             Cursor = Cursors.Default
-            ' The form is hidden, not closed. Its controls keep their current values, and the Load
-            ' handler does not run again when it is shown later.
-            Me.Hide()
+            ' Ends the dialog: the form is hidden, not closed. Its controls keep their current
+            ' values, and the Load handler does not run again when it is shown later.
+            DialogResult = DialogResult.OK
         End If
     End Sub
 

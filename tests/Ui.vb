@@ -1,6 +1,7 @@
 Imports System.Threading
 Imports System.Windows.Forms
 Imports SmartBoxcall.My
+Imports Xunit
 
 ''' <summary>
 ''' Runs the tests' window work on one thread, as the program's default form instances belong to
@@ -51,7 +52,10 @@ Public Module Ui
         Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Visible AndAlso f.Modal AndAlso Not answered.Contains(f))
         If dialog IsNot Nothing AndAlso answers.Count > 0 Then
             answered.Add(dialog)
-            answers.Dequeue()(dialog)
+            AddHandler dialog.VisibleChanged, Sub() answered.Remove(dialog)
+            ' Run outside the tick: a timer does not tick again while its handler runs.
+            Dim action As Action(Of Form) = answers.Dequeue()
+            pump.BeginInvoke(Sub() action(dialog))
         End If
     End Sub
 
@@ -65,13 +69,34 @@ Public Module Ui
             End Sub)
     End Sub
 
+    ''' <summary>Starts an SCB stand-in on the state in this folder and plugs it in on /dev/ttyS0.</summary>
+    Public Function Plug(ByVal folder As String) As ScbStandIn.Scb
+        Dim box As New ScbStandIn.Scb(folder)
+        Process.Start("mount", "--bind " & box.Start() & " /dev/ttyS0").WaitForExit()
+        Return box
+    End Function
+
+    Public Sub Unplug(ByVal box As ScbStandIn.Scb)
+        Process.Start("mount", "--bind /dev/null /dev/ttyS0").WaitForExit()
+        box.Stop()
+    End Sub
+
+    ''' <summary>Waits for the stand-in to have handled what the program sent it.</summary>
+    Public Sub Eventually(ByVal condition As Func(Of Boolean))
+        Dim until As Date = Now.AddSeconds(3)
+        While Not condition() AndAlso Now < until
+            Threading.Thread.Sleep(20)
+        End While
+        Assert.True(condition())
+    End Sub
+
     ''' <summary>Ends what a test left of the program, so that the next one starts anew.</summary>
     Public Sub Finish()
         Run(Sub()
+                MyProject.Forms.StartUp = Nothing
                 MyProject.Forms.Settings = Nothing
                 MyProject.Forms.Manual = Nothing
                 MyProject.Forms.Main = Nothing
-                MyProject.Forms.StartUp = Nothing
             End Sub)
     End Sub
 End Module

@@ -149,13 +149,18 @@ Public Class Scb
                 Dim sensor As String = Path.Combine(folder, "sensor")
                 Reply(If(File.Exists(sensor), File.ReadAllText(sensor).Trim(), "32768"), "read sensor")
             Case 10
-                Dim lines As New List(Of String) From {String.Join(",", Input) & ",", String.Concat(Info.Select(Function(text) text & ","))}
-                lines.AddRange(Outputs.Select(Function(curve) curve.Length & "," & String.Concat(curve.Select(Function(value) value & ","))))
-                File.WriteAllLines(Path.Combine(folder, "state"), lines, Latin1)
-                Console.WriteLine("save in " & Path.Combine(folder, "state"))
+                Save()
             Case 11
                 Console.WriteLine("disconnect")
         End Select
+    End Sub
+
+    ''' <summary>Stores the live state, as the bodies of the write commands, one a line.</summary>
+    Public Sub Save()
+        Dim lines As New List(Of String) From {String.Join(",", Input) & ",", String.Concat(Info.Select(Function(text) text & ","))}
+        lines.AddRange(Outputs.Select(Function(curve) curve.Length & "," & String.Concat(curve.Select(Function(value) value & ","))))
+        File.WriteAllLines(Path.Combine(folder, "state"), lines, Latin1)
+        Console.WriteLine("save in " & Path.Combine(folder, "state"))
     End Sub
 
     Private Sub Reply(ByVal text As String, ByVal what As String)
