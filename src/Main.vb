@@ -605,6 +605,8 @@ Public Class Main
             End If
             NextDraw()
             ShowOutputPoint(OutChannel, OutCtar(OutChannel).Tracker)
+            AddHandler PGraph.MouseMove, AddressOf NewDrawable_MouseMove
+            AddHandler PGraph.MouseUp, AddressOf NewDrawable_MouseUp
         Else                                                                    'Input select
             For Counter1 = 1 To 8
                 If Counter1 < 4 Then

@@ -3,24 +3,7 @@ Imports Xunit
 
 ''' <summary>Connect and Settings, through the program's forms, against the SCB stand-in.</summary>
 Public Class SettingsTests
-    Implements IDisposable
-
-    Private ReadOnly folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())).FullName
-    Private box As ScbStandIn.Scb
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Finish()
-        Unplug(box)
-        IO.Directory.Delete(folder, True)
-    End Sub
-
-    ''' <summary>Plugs the stand-in in, starts the program and connects; settings answers the Settings dialog.</summary>
-    Private Sub Connect(ByVal settings As Action(Of Settings))
-        If box Is Nothing Then box = Plug(folder)
-        Start()
-        OnDialog(Sub(dialog) settings(dialog))
-        Run(Sub() MyProject.Forms.StartUp.B_connect.PerformClick())
-    End Sub
+    Inherits ScbTest
 
     <Fact>
     Public Sub ConnectReadsTheBox()

@@ -42,21 +42,24 @@ Public Module Ui
 
     ''' <summary>Answers the next message box by clicking the button with this text.</summary>
     Public Sub OnMessage(ByVal button As String)
-        OnDialog(Sub(box)
-                     Messages.Add(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box))
-                     box.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = button).PerformClick()
-                 End Sub)
+        OnDialog(Sub(box) Reply(box, button))
+    End Sub
+
+    Private Sub Reply(ByVal box As Form, ByVal button As String)
+        Messages.Add(box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(box))
+        box.Controls.OfType(Of Button)().Last(Function(b) button Is Nothing OrElse b.Text.Replace("&", "") = button).PerformClick()
     End Sub
 
     Private Sub Answer(ByVal sender As Object, ByVal e As EventArgs)
         Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Visible AndAlso f.Modal AndAlso Not answered.Contains(f))
-        If dialog IsNot Nothing AndAlso answers.Count > 0 Then
-            answered.Add(dialog)
-            AddHandler dialog.VisibleChanged, Sub() answered.Remove(dialog)
-            ' Run outside the tick: a timer does not tick again while its handler runs.
-            Dim action As Action(Of Form) = answers.Dequeue()
-            pump.BeginInvoke(Sub() action(dialog))
-        End If
+        If dialog Is Nothing OrElse (answers.Count = 0 AndAlso dialog.GetType().Name <> "MessageBoxForm") Then Return
+        answered.Add(dialog)
+        AddHandler dialog.VisibleChanged, Sub() answered.Remove(dialog)
+        ' A message box that no test expects gets its last button, so that the test fails on
+        ' Messages instead of hanging. Either runs outside the tick: a timer does not tick again
+        ' while its handler runs.
+        Dim action As Action(Of Form) = If(answers.Count > 0, answers.Dequeue(), Sub(box) Reply(box, Nothing))
+        pump.BeginInvoke(Sub() action(dialog))
     End Sub
 
     ''' <summary>Starts the program as its application framework does: Main made and shown.</summary>
