@@ -22,6 +22,7 @@ Public Class SettingsTests
         Assert.Equal(1, outputType)
         Run(Sub()
                 Assert.True(MyProject.Forms.Main.Visible)
+                Assert.True(MyProject.Forms.Main.Enabled)
                 Assert.False(MyProject.Forms.StartUp.Visible)
                 Assert.Equal("Bow", MyProject.Forms.Main.OutCtar(0).Name)
                 Assert.Equal(30000, MyProject.Forms.Main.OutCtar(2).Corar(3))
