@@ -37,7 +37,7 @@ Public Module Ui
 
     ''' <summary>Answers the next modal dialog that opens with this action.</summary>
     Public Sub OnDialog(ByVal action As Action(Of Form))
-        answers.Enqueue(action)
+        Run(Sub() answers.Enqueue(action))
     End Sub
 
     ''' <summary>Answers the next message box by clicking the button with this text.</summary>
