@@ -18,7 +18,7 @@ export MONO_CONFIG=$(mktemp)
 sed 's|^\(\s*<dllmap dll="MonoPosixHelper".*\)$|<dllmap dll="MonoPosixHelper"><dllentry dll="libc.so.6" name="set_signal" target="isatty"/></dllmap>\n\1|' /etc/mono/config > "$MONO_CONFIG"
 if [ "$2" = test ]; then
     exec timeout 1200 mono "${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe" \
-        tests/bin/Debug/net48/SmartBoxcall.Tests.dll -noappdomain -parallel none ${XUNIT_ARGS}
+        tests/bin/Debug/net48/SmartBoxcall.Tests.dll -noappdomain -parallel none
 fi
 if [ "$3" != --no-scb ]; then
     state=${SCB_STATE:-$HOME/.scb-stand-in}
