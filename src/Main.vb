@@ -1135,7 +1135,7 @@ Public Class Main
                 Dim ps As New Process
 
                 ps.StartInfo.FileName = "SCB manual.pdf"
-                ps.Start()
+                OpenDocument(ps)
                 Return True
             ' Other keys fall through and the function returns False.
             Case Else
@@ -1157,10 +1157,22 @@ Public Class Main
         Dim ps As New Process
         Try
             ps.StartInfo.FileName = "561144162.HAN (15-01-10).pdf"
-            ps.Start()
+            OpenDocument(ps)
         Catch ex As Exception
             MsgBox("Manual not found")
         End Try
+    End Sub
+
+    ' Mono off Windows hands no document to a viewer: xdg-open gets it, and is not waited for;
+    ' a missing document fails as Process.Start does.
+    Private Shared Sub OpenDocument(ByVal ps As Process)
+        If Environment.OSVersion.Platform <> PlatformID.Win32NT Then
+            If Not IO.File.Exists(ps.StartInfo.FileName) Then Throw New System.ComponentModel.Win32Exception(2)
+            ps.StartInfo.Arguments = """" & ps.StartInfo.FileName & """"
+            ps.StartInfo.FileName = "xdg-open"
+            ps.StartInfo.UseShellExecute = False
+        End If
+        ps.Start()
     End Sub
 
     Private Sub SaveAll()
