@@ -1226,7 +1226,7 @@ Public Class Main
     Private Sub GenerateReport()
         SaveFileDialog1.DefaultExt = ".txt"
         SaveFileDialog1.AddExtension = True
-        SaveFileDialog1.FileName = "SCB report " & Today & ".txt"
+        SaveFileDialog1.FileName = "SCB report " & Today.ToString("dd-MM-yyyy") & ".txt"
         SaveFileDialog1.Filter = "(*.txt)|*.txt"
         If SaveFileDialog1.ShowDialog = DialogResult.OK Then
             Dim filewriter As IO.StreamWriter = New System.IO.StreamWriter(SaveFileDialog1.FileName)

@@ -14,6 +14,21 @@ Public Class CalibrationTests
         IO.File.WriteAllText(IO.Path.Combine(folder, "sensor"), value)
     End Sub
 
+    ''' <summary>The report that Generate report writes in the test's folder, under this name or, with Nothing, the proposed one.</summary>
+    Private Function Report(ByVal name As String) As String
+        OnDialog(Sub(dialog)
+                     If name IsNot Nothing Then Descendants(dialog).OfType(Of ComboBox)().First(Function(box) box.Text.StartsWith("SCB report")).Text = name
+                     Descendants(dialog).OfType(Of Button)().First(Function(button) button.Text.Replace("&", "") = "Save").PerformClick()
+                 End Sub)
+        Dim file As String = Nothing
+        Run(Sub()
+                MyProject.Forms.Main.SaveFileDialog1.InitialDirectory = folder
+                MyProject.Forms.Main.B_saveReport.PerformClick()
+                file = MyProject.Forms.Main.SaveFileDialog1.FileName
+            End Sub)
+        Return IO.File.ReadAllText(file).Replace(vbCr, "")
+    End Function
+
     <Fact>
     Public Sub CorrectSelectedPointTakesTheSensorValueAndWarnsBelowTheLeftNeighbour()
         ConnectAndCancel()
@@ -118,18 +133,18 @@ Public Class CalibrationTests
                     dialog.CBout3.Checked = False
                     dialog.B_ok.PerformClick()
                 End Sub)
-        Dim report As String = IO.Path.Combine(folder, "report.txt")
-        OnDialog(Sub(dialog)
-                     Descendants(dialog).OfType(Of ComboBox)().First(Function(name) name.Text.StartsWith("SCB report")).Text = report
-                     Descendants(dialog).OfType(Of Button)().First(Function(button) button.Text.Replace("&", "") = "Save").PerformClick()
-                 End Sub)
-        Run(Sub() MyProject.Forms.Main.B_saveReport.PerformClick())
-        Dim text As String = IO.File.ReadAllText(report).Replace(vbCr, "")
+        Dim text As String = Report("report.txt")
         Assert.Contains("Technician         :   Jan" & vbLf, text)
         Assert.Contains("Rudder system type :   30 / 0 / 30 Degrees" & vbLf, text)
         Assert.Contains("Indicator 1 (Output 1)" & vbLf & "- Enabled" & vbLf, text)
         Assert.Contains("Indicator 3 (Output 3)" & vbLf & "- Disabled" & vbLf, text)
         Assert.Contains("Indicator 10 (Output 10)" & vbLf & "- Enabled" & vbLf, text)
+    End Sub
+
+    <Fact>
+    Public Sub ReportUnderTheProposedNameIsWritten()
+        ConnectAndCancel()
+        Assert.StartsWith("SCB calibration report", Report(Nothing))
     End Sub
 
     <Fact>
