@@ -25,10 +25,9 @@ if [ "$3" != --no-scb ]; then
     mkdir -p "$state"
     : > "$state/log"
     mono stubs/ScbStandIn/bin/Debug/net48/ScbStandIn.exe "$state" > >(tee "$state/log") &
-    standin=$!
+    trap "kill $!" EXIT
     until pty=$(grep -o '/dev/pts/[0-9]*' "$state/log" 2>/dev/null); do sleep 0.2; done
     mount --bind "$pty" /dev/ttyS0
 fi
 cd src/bin/Debug/net48
 mono SmartBoxcall.exe
-[ -z "$standin" ] || kill $standin
