@@ -6,10 +6,6 @@ Imports Xunit
 Public Class CalibrationTests
     Inherits ScbTest
 
-    Private Sub ConnectAndCancel()
-        Connect(Sub(dialog) dialog.B_cancel.PerformClick())
-    End Sub
-
     Private Sub Sensor(ByVal value As Integer)
         IO.File.WriteAllText(IO.Path.Combine(folder, "sensor"), value)
     End Sub

@@ -32,7 +32,7 @@ Public Class HelpTests
 
     <Fact>
     Public Sub HelpHandsTheManualToTheViewerAndSaysWhenItIsMissing()
-        Connect(Sub(dialog) dialog.B_cancel.PerformClick())
+        ConnectAndCancel()
         WithViewer(manuals, Sub() MyProject.Forms.Main.B_help.PerformClick())
         Eventually(Function() Viewed() = "561144162.HAN (15-01-10).pdf" & vbLf)
         OnMessage("OK")
@@ -42,7 +42,7 @@ Public Class HelpTests
 
     <Fact>
     Public Sub F1HandsTheScbManualToTheViewer()
-        Connect(Sub(dialog) dialog.B_cancel.PerformClick())
+        ConnectAndCancel()
         WithViewer(manuals, Sub() Press(Windows.Forms.Keys.F1))
         Eventually(Function() Viewed() = "SCB manual.pdf" & vbLf)
     End Sub

@@ -21,6 +21,10 @@ Public MustInherit Class ScbTest
         Run(Sub() MyProject.Forms.StartUp.B_connect.PerformClick())
     End Sub
 
+    Protected Sub ConnectAndCancel()
+        Connect(Sub(dialog) dialog.B_cancel.PerformClick())
+    End Sub
+
     ''' <summary>A key as the main window takes it.</summary>
     Protected Shared Sub Press(ByVal key As Windows.Forms.Keys)
         GetType(Main).GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(MyProject.Forms.Main, {New Windows.Forms.Message(), key})
