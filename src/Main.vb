@@ -119,6 +119,8 @@ Public Class Main
         'make suer there is no further programm activaty if the program is closed.
         Settings.Dispose()
         SaveAndClose()
+        ' Cancel on a prompt leaves the SCB connected and the window open.
+        e.Cancel = Connected
     End Sub
 
     Private Sub B_input_correct_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles B_input_correct.Click
@@ -533,7 +535,9 @@ Public Class Main
 
         ' The graph is built in a bitmap and copied in one call. Graph_Paint calls NextDraw, so
         ' the graph is rebuilt on every repaint.
-        PGraph.CreateGraphics.DrawImageUnscaled(Canvas, 0, 0)
+        Using panel As Graphics = PGraph.CreateGraphics
+            panel.DrawImageUnscaled(Canvas, 0, 0)
+        End Using
 
         Canvas.Dispose()
         g.Dispose()
@@ -1134,8 +1138,12 @@ Public Class Main
             Case Keys.F1
                 Dim ps As New Process
 
-                ps.StartInfo.FileName = "SCB manual.pdf"
-                OpenDocument(ps)
+                Try
+                    ps.StartInfo.FileName = "SCB manual.pdf"
+                    OpenDocument(ps)
+                Catch ex As Exception
+                    MsgBox("Manual not found")
+                End Try
                 Return True
             ' Other keys fall through and the function returns False.
             Case Else

@@ -144,10 +144,13 @@ Public Class CalibrationTests
     End Sub
 
     <Fact>
-    Public Sub ExitAnsweredNoSendsTheDisconnectAndDisposesMain()
+    Public Sub CloseAnsweredCancelStaysAndExitAnsweredNoSendsTheDisconnectAndDisposesMain()
         ConnectAndCancel()
         Dim main As Main = Nothing
         Run(Sub() main = MyProject.Forms.Main)
+        OnMessage("Cancel")
+        Run(Sub() main.Close())
+        Assert.False(main.IsDisposed)
         Dim printed As New IO.StringWriter()
         Dim console As IO.TextWriter = System.Console.Out
         System.Console.SetOut(IO.TextWriter.Synchronized(printed))
@@ -159,7 +162,7 @@ Public Class CalibrationTests
         Finally
             System.Console.SetOut(console)
         End Try
-        Assert.Equal({"Do you want to save the settings?", "You can now safely disconnect the SCB"}, Messages)
+        Assert.Equal({"Do you want to save the settings?", "Do you want to save the settings?", "You can now safely disconnect the SCB"}, Messages)
         Assert.True(main.IsDisposed)
     End Sub
 End Class

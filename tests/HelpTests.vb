@@ -41,9 +41,12 @@ Public Class HelpTests
     End Sub
 
     <Fact>
-    Public Sub F1HandsTheScbManualToTheViewer()
+    Public Sub F1HandsTheScbManualToTheViewerAndSaysWhenItIsMissing()
         ConnectAndCancel()
         WithViewer(manuals, Sub() Press(Windows.Forms.Keys.F1))
         Eventually(Function() Viewed() = "SCB manual.pdf" & vbLf)
+        OnMessage("OK")
+        WithViewer(folder, Sub() Press(Windows.Forms.Keys.F1))
+        Assert.Equal({"Manual not found"}, Messages)
     End Sub
 End Class
