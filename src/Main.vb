@@ -115,7 +115,7 @@ Public Class Main
 
     End Sub
 
-    Private Sub Form1_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+    Private Sub Main_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         'make suer there is no further programm activaty if the program is closed.
         Settings.Dispose()
         SaveAndClose()
@@ -286,7 +286,7 @@ Public Class Main
     End Sub
 
 
-    Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBOutCall.CheckedChanged
+    Private Sub CBOutCall_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBOutCall.CheckedChanged
         OutCtar(OutChannel).Calibrated = CBOutCall.Checked
     End Sub
 
@@ -609,8 +609,8 @@ Public Class Main
             End If
             NextDraw()
             ShowOutputPoint(OutChannel, OutCtar(OutChannel).Tracker)
-            AddHandler PGraph.MouseMove, AddressOf NewDrawable_MouseMove
-            AddHandler PGraph.MouseUp, AddressOf NewDrawable_MouseUp
+            AddHandler PGraph.MouseMove, AddressOf PGraph_MouseMove
+            AddHandler PGraph.MouseUp, AddressOf PGraph_MouseUp
         Else                                                                    'Input select
             For Counter1 = 1 To 8
                 If Counter1 < 4 Then
@@ -637,7 +637,7 @@ Public Class Main
         
     End Sub
 
-    Private Sub NewDrawable_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub PGraph_MouseMove(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         Dim smooting As Integer
         Dim amountPoints As Integer
         amountPoints = OutCtar(OutChannel).Corar.Length - 1
@@ -678,9 +678,9 @@ Public Class Main
         NextDraw()
     End Sub
 
-    Private Sub NewDrawable_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
-        RemoveHandler PGraph.MouseMove, AddressOf NewDrawable_MouseMove
-        RemoveHandler PGraph.MouseUp, AddressOf NewDrawable_MouseUp
+    Private Sub PGraph_MouseUp(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        RemoveHandler PGraph.MouseMove, AddressOf PGraph_MouseMove
+        RemoveHandler PGraph.MouseUp, AddressOf PGraph_MouseUp
     End Sub
 
     ''' <summary>

@@ -12,7 +12,7 @@ Public Class StartUp
     End Sub
 
     ''' <summary>Handles the initial form activated (shown)</summary>
-    Private Sub StartUp_Activated(sender As System.Object, e As System.EventArgs) Handles MyBase.Shown
+    Private Sub StartUp_Shown(sender As System.Object, e As System.EventArgs) Handles MyBase.Shown
         BeginInvoke(New MethodInvoker(Sub() Main.Hide()))
         Refresh()
     End Sub
