@@ -70,7 +70,7 @@ Partial Class Settings
         Me.TBout6 = New System.Windows.Forms.TextBox
         Me.CBout6 = New System.Windows.Forms.CheckBox
         Me.CBout9 = New System.Windows.Forms.CheckBox
-        Me.TBin = New System.Windows.Forms.GroupBox
+        Me.GBinout = New System.Windows.Forms.GroupBox
         Me.LcallI = New System.Windows.Forms.Label
         Me.Lin = New System.Windows.Forms.Label
         Me.TextBox1 = New System.Windows.Forms.TextBox
@@ -92,7 +92,7 @@ Partial Class Settings
         Me.GBproject = New System.Windows.Forms.GroupBox
         Me.B_cancel = New System.Windows.Forms.Button
         Me.B_help = New System.Windows.Forms.Button
-        Me.TBin.SuspendLayout()
+        Me.GBinout.SuspendLayout()
         Me.GBsystem.SuspendLayout()
         CType(Me.NUDmaxPT, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.NUDmaxSTB, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -543,57 +543,57 @@ Partial Class Settings
         Me.CBout9.Text = "Enabled"
         Me.CBout9.UseVisualStyleBackColor = True
         '
-        'TBin
+        'GBinout
         '
-        Me.TBin.Controls.Add(Me.LcallI)
-        Me.TBin.Controls.Add(Me.Lin)
-        Me.TBin.Controls.Add(Me.TextBox1)
-        Me.TBin.Controls.Add(Me.LcallO10)
-        Me.TBin.Controls.Add(Me.LcallO9)
-        Me.TBin.Controls.Add(Me.LcallO8)
-        Me.TBin.Controls.Add(Me.LcallO7)
-        Me.TBin.Controls.Add(Me.LcallO6)
-        Me.TBin.Controls.Add(Me.LcallO5)
-        Me.TBin.Controls.Add(Me.LcallO4)
-        Me.TBin.Controls.Add(Me.LcallO3)
-        Me.TBin.Controls.Add(Me.LcallO2)
-        Me.TBin.Controls.Add(Me.LcallO1)
-        Me.TBin.Controls.Add(Me.Lout1)
-        Me.TBin.Controls.Add(Me.CBout7)
-        Me.TBin.Controls.Add(Me.TBout10)
-        Me.TBin.Controls.Add(Me.CBout9)
-        Me.TBin.Controls.Add(Me.TBout7)
-        Me.TBin.Controls.Add(Me.Lout3)
-        Me.TBin.Controls.Add(Me.CBout6)
-        Me.TBin.Controls.Add(Me.CBout10)
-        Me.TBin.Controls.Add(Me.Lout7)
-        Me.TBin.Controls.Add(Me.TBout6)
-        Me.TBin.Controls.Add(Me.CBout8)
-        Me.TBin.Controls.Add(Me.CBout2)
-        Me.TBin.Controls.Add(Me.CBout3)
-        Me.TBin.Controls.Add(Me.CBout4)
-        Me.TBin.Controls.Add(Me.CBout5)
-        Me.TBin.Controls.Add(Me.Lout2)
-        Me.TBin.Controls.Add(Me.Lout4)
-        Me.TBin.Controls.Add(Me.TBout4)
-        Me.TBin.Controls.Add(Me.Lout5)
-        Me.TBin.Controls.Add(Me.TBout8)
-        Me.TBin.Controls.Add(Me.CBout1)
-        Me.TBin.Controls.Add(Me.TBout9)
-        Me.TBin.Controls.Add(Me.Lout9)
-        Me.TBin.Controls.Add(Me.Lout6)
-        Me.TBin.Controls.Add(Me.Lout8)
-        Me.TBin.Controls.Add(Me.TBout3)
-        Me.TBin.Controls.Add(Me.Lout10)
-        Me.TBin.Controls.Add(Me.TBout1)
-        Me.TBin.Controls.Add(Me.TBout2)
-        Me.TBin.Controls.Add(Me.TBout5)
-        Me.TBin.Location = New System.Drawing.Point(12, 163)
-        Me.TBin.Name = "TBin"
-        Me.TBin.Size = New System.Drawing.Size(610, 186)
-        Me.TBin.TabIndex = 93
-        Me.TBin.TabStop = False
-        Me.TBin.Text = "Input / Outputs configuration"
+        Me.GBinout.Controls.Add(Me.LcallI)
+        Me.GBinout.Controls.Add(Me.Lin)
+        Me.GBinout.Controls.Add(Me.TextBox1)
+        Me.GBinout.Controls.Add(Me.LcallO10)
+        Me.GBinout.Controls.Add(Me.LcallO9)
+        Me.GBinout.Controls.Add(Me.LcallO8)
+        Me.GBinout.Controls.Add(Me.LcallO7)
+        Me.GBinout.Controls.Add(Me.LcallO6)
+        Me.GBinout.Controls.Add(Me.LcallO5)
+        Me.GBinout.Controls.Add(Me.LcallO4)
+        Me.GBinout.Controls.Add(Me.LcallO3)
+        Me.GBinout.Controls.Add(Me.LcallO2)
+        Me.GBinout.Controls.Add(Me.LcallO1)
+        Me.GBinout.Controls.Add(Me.Lout1)
+        Me.GBinout.Controls.Add(Me.CBout7)
+        Me.GBinout.Controls.Add(Me.TBout10)
+        Me.GBinout.Controls.Add(Me.CBout9)
+        Me.GBinout.Controls.Add(Me.TBout7)
+        Me.GBinout.Controls.Add(Me.Lout3)
+        Me.GBinout.Controls.Add(Me.CBout6)
+        Me.GBinout.Controls.Add(Me.CBout10)
+        Me.GBinout.Controls.Add(Me.Lout7)
+        Me.GBinout.Controls.Add(Me.TBout6)
+        Me.GBinout.Controls.Add(Me.CBout8)
+        Me.GBinout.Controls.Add(Me.CBout2)
+        Me.GBinout.Controls.Add(Me.CBout3)
+        Me.GBinout.Controls.Add(Me.CBout4)
+        Me.GBinout.Controls.Add(Me.CBout5)
+        Me.GBinout.Controls.Add(Me.Lout2)
+        Me.GBinout.Controls.Add(Me.Lout4)
+        Me.GBinout.Controls.Add(Me.TBout4)
+        Me.GBinout.Controls.Add(Me.Lout5)
+        Me.GBinout.Controls.Add(Me.TBout8)
+        Me.GBinout.Controls.Add(Me.CBout1)
+        Me.GBinout.Controls.Add(Me.TBout9)
+        Me.GBinout.Controls.Add(Me.Lout9)
+        Me.GBinout.Controls.Add(Me.Lout6)
+        Me.GBinout.Controls.Add(Me.Lout8)
+        Me.GBinout.Controls.Add(Me.TBout3)
+        Me.GBinout.Controls.Add(Me.Lout10)
+        Me.GBinout.Controls.Add(Me.TBout1)
+        Me.GBinout.Controls.Add(Me.TBout2)
+        Me.GBinout.Controls.Add(Me.TBout5)
+        Me.GBinout.Location = New System.Drawing.Point(12, 163)
+        Me.GBinout.Name = "GBinout"
+        Me.GBinout.Size = New System.Drawing.Size(610, 186)
+        Me.GBinout.TabIndex = 93
+        Me.GBinout.TabStop = False
+        Me.GBinout.Text = "Input / Outputs configuration"
         '
         'LcallI
         '
@@ -826,7 +826,7 @@ Partial Class Settings
         Me.Controls.Add(Me.B_cancel)
         Me.Controls.Add(Me.GBproject)
         Me.Controls.Add(Me.GBsystem)
-        Me.Controls.Add(Me.TBin)
+        Me.Controls.Add(Me.GBinout)
         Me.Controls.Add(Me.B_ok)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
@@ -836,8 +836,8 @@ Partial Class Settings
         Me.SizeGripStyle = System.Windows.Forms.SizeGripStyle.Hide
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Settings"
-        Me.TBin.ResumeLayout(False)
-        Me.TBin.PerformLayout()
+        Me.GBinout.ResumeLayout(False)
+        Me.GBinout.PerformLayout()
         Me.GBsystem.ResumeLayout(False)
         Me.GBsystem.PerformLayout()
         CType(Me.NUDmaxPT, System.ComponentModel.ISupportInitialize).EndInit()
@@ -894,7 +894,7 @@ Partial Class Settings
     Friend WithEvents TBout6 As System.Windows.Forms.TextBox
     Friend WithEvents CBout6 As System.Windows.Forms.CheckBox
     Friend WithEvents CBout9 As System.Windows.Forms.CheckBox
-    Friend WithEvents TBin As System.Windows.Forms.GroupBox
+    Friend WithEvents GBinout As System.Windows.Forms.GroupBox
     Friend WithEvents GBsystem As System.Windows.Forms.GroupBox
     Friend WithEvents GBproject As System.Windows.Forms.GroupBox
     Friend WithEvents B_cancel As System.Windows.Forms.Button
