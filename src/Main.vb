@@ -43,7 +43,7 @@ Public Class Main
 
 
     Public Sub New()
-        InCtar.type = 0
+        InCtar.type = INPUT
         InCtar.Corar = New Integer(8) {}
         InCtar.Plaar = New Integer(8) {}
         InCtar.Callar = New Integer(8) {}
@@ -57,17 +57,17 @@ Public Class Main
         InCtar.Plaar(7) = 33
         InCtar.Plaar(8) = 35
 
-        OutCtar(0).type = 1
-        OutCtar(1).type = 1
-        OutCtar(2).type = 1
-        OutCtar(3).type = 1
-        OutCtar(4).type = 1
-        OutCtar(5).type = 1
-        OutCtar(6).type = 1
-        OutCtar(7).type = 1
-        OutCtar(8).type = 1
-        OutCtar(9).type = 1
-        OutCtar(10).type = 1
+        OutCtar(0).type = OUTPUT
+        OutCtar(1).type = OUTPUT
+        OutCtar(2).type = OUTPUT
+        OutCtar(3).type = OUTPUT
+        OutCtar(4).type = OUTPUT
+        OutCtar(5).type = OUTPUT
+        OutCtar(6).type = OUTPUT
+        OutCtar(7).type = OUTPUT
+        OutCtar(8).type = OUTPUT
+        OutCtar(9).type = OUTPUT
+        OutCtar(10).type = OUTPUT
         ' These 8-element arrays are replaced by AdjustIndicatorScale below.
         OutCtar(0).Corar = New Integer(7) {}
         OutCtar(1).Corar = New Integer(7) {}
