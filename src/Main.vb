@@ -31,7 +31,6 @@ Public Class Main
     Private factor As Double
     'brush/pen/bitmap
     Private myPen As Pen = New Pen(Color.Black, 2)
-    Private myBrush As Brushes
 
     Private myFont As Font = New Font("Arial", 9.75, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
     Private myFontbold As Font = New Font("Arial", 9.75, FontStyle.Bold, GraphicsUnit.Point, CType(0, Byte))
@@ -418,11 +417,11 @@ Public Class Main
 
         g.DrawString("Degrees(°)", myFont, Brushes.Black, PGraph.Width / 2, PGraph.Height - myFont.Height - 8)
         If struct.type = OUTPUT Then
-            g.DrawString(-Val(GraphindicatorScale), myFont, Brushes.Black, xoffset, PGraph.Height - myFont.Height - 8)
-            g.DrawString(Val(GraphindicatorScale), myFont, Brushes.Black, graphwidth + xoffset, PGraph.Height - myFont.Height - 8)
+            g.DrawString(-GraphindicatorScale, myFont, Brushes.Black, xoffset, PGraph.Height - myFont.Height - 8)
+            g.DrawString(GraphindicatorScale, myFont, Brushes.Black, graphwidth + xoffset, PGraph.Height - myFont.Height - 8)
             ' Output points are evenly spaced from -scale to +scale. With scale 45 and 7 points,
             ' Tracker 2 is labelled 90/6 × 2 - 45 = -15°.
-            g.DrawString(CType((Val(GraphindicatorScale) * 2 / PeakAmount * struct.Tracker - Val(GraphindicatorScale)), Integer), myFont, Brushes.Black, (graphwidth / PeakAmount * struct.Tracker) + xoffset + 2, CInt(yoffset + graphheight - 4369 / factor))
+            g.DrawString(CType((GraphindicatorScale * 2 / PeakAmount * struct.Tracker - GraphindicatorScale), Integer), myFont, Brushes.Black, (graphwidth / PeakAmount * struct.Tracker) + xoffset + 2, CInt(yoffset + graphheight - 4369 / factor))
         ElseIf struct.type = INPUT Then
             g.DrawString(0 - struct.Plaar(1), myFont, Brushes.Black, xoffset, PGraph.Height - myFont.Height - 8)
             g.DrawString((struct.Plaar(7)), myFont, Brushes.Black, graphwidth + xoffset, PGraph.Height - myFont.Height - 8)
@@ -689,7 +688,6 @@ Public Class Main
     ''' </summary>
     Public Function connect() As Integer
         Me.Cursor = Cursors.WaitCursor
-        Dim y As Integer = 1
         Dim err As Integer = 0
         Dim buffer As String
         Dim Comm As String
@@ -911,7 +909,7 @@ Public Class Main
         If Connected Then
             Dim pointnumber As Integer
             devComm.Write("^")
-            devComm.Write(Val(curve))
+            devComm.Write(curve)
             devComm.Write("<")
             ' Sent as "^", channel, "<", then the point count first, matching the count field
             ' ReadOutputCurve expects back.
@@ -937,20 +935,20 @@ Public Class Main
 
         If Connected Then
             devComm.Write("?")
-            devComm.Write(Val(curve))
+            devComm.Write(curve)
             devComm.Write("^")
             ' Format is "?", channel, "^", point, ","; only the selection is sent, no value.
-            devComm.Write(Val(point) & ",")
+            devComm.Write(point & ",")
         End If
     End Sub
 
     Private Sub WriteOutputPoint(ByVal curve As Integer, ByVal point As Integer)
         If Connected Then
             devComm.Write("?")
-            devComm.Write(Val(curve))
+            devComm.Write(curve)
             devComm.Write("<")
             ' Format is "?", channel, "<", point, ",", value, ",", "!".
-            devComm.Write(Val(point) & ",")
+            devComm.Write(point & ",")
             devComm.Write(OutCtar(curve).Corar(point) & ",")
             devComm.Write("!")
         End If
@@ -959,7 +957,6 @@ Public Class Main
     Private Sub ReadInputPoint()
         If Connected Then
             Dim buffer As String
-            Dim box As Integer
             devComm.DiscardInBuffer()
             devComm.Write("?")
             devComm.Write(0)
@@ -978,7 +975,6 @@ Public Class Main
             Dim counter As Integer
             Dim buffer As String
             Dim sort_buffer As String
-            Dim dtime As Integer = 100
             devComm.DiscardInBuffer()
             devComm.Write("&")
             devComm.Write(">")
@@ -1009,7 +1005,6 @@ Public Class Main
             Dim counter As Integer
             Dim buffer As String
             Dim sort_buffer As String
-            Dim dtime As Integer = 100
             Dim N As Integer
 
             devComm.DiscardInBuffer()
