@@ -96,6 +96,10 @@ Public Module Ui
     ''' <summary>Ends what a test left of the program, so that the next one starts anew.</summary>
     Public Sub Finish()
         Run(Sub()
+                ' StartUp disposes Main as it goes: where the program already disposed Main, the default
+                ' instance would make a new Main, and with it a StartUp that nothing disposes. A live Main
+                ' made here takes the StartUp that is there.
+                Dim live As Main = MyProject.Forms.Main
                 MyProject.Forms.StartUp = Nothing
                 MyProject.Forms.Settings = Nothing
                 MyProject.Forms.Manual = Nothing
